@@ -20,10 +20,10 @@ Public Class FormNcMirror
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             DataGridView1.Rows.Clear()
             For Each Fname In OpenFileDialog1.FileNames
-                ' InStrRev gives the 1-based position of the last backslash. For "C:\nc\a.nc" it
+                ' InStrRev gives the 1-based position of the last separator. For "C:\nc\a.nc" it
                 ' is 6, which gives the name "a.nc" and the folder "C:\nc" without a trailing
-                ' backslash.
-                leng = InStrRev(Fname, "\")
+                ' separator.
+                leng = InStrRev(Fname, IO.Path.DirectorySeparatorChar)
                 Mname = Fname.Substring(leng)
                 ' The folder is taken from the first selected file only. Every row is later opened
                 ' from that one folder.
@@ -626,233 +626,6 @@ Public Class FormNcMirror
 
     End Sub
 
-    Private Function read3nc() As Boolean
-
-        Dim ss As String
-        Dim i As Integer
-        Dim j As Integer
-        Dim cc As Char
-
-        ' igx(1) and igx(3) are the values copied into GFlg1 and GFlg2. They start at 0 for every
-        ' file so state from the previous file does not carry over.
-        igx(1) = 0
-        igx(2) = 17
-        igx(3) = 0
-        igx(4) = 90
-
-        ' The start point is set to the origin before the first block is read.
-        hpp(1) = 0
-        hpp(2) = 0
-        hpp(3) = 0
-        Call movf(3, hpp, Pmd)
-
-        az = 0
-        bz = 0
-        NCD = 0
-        NCS = 0
-        NCF = 0
-        NCO = 0
-        G92Flag = 0
-
-        Do While True
-
-            ss = Ssr.ReadLine
-
-            If ss Is Nothing Then
-                '未処理データのチェック　及び　残った補助データの処理
-                Exit Do
-            End If
-            ncLen = Len(ss)
-
-            j = 0
-
-            cc = ss.Substring(j, 1)
-
-            ' Lines starting with % or ( are not parsed as moves. A G92 inside them is still
-            ' recorded for the output header.
-            If cc = "%" Or cc = "(" Then
-                If ss.Contains("G92") Then
-                    G92Flag = 1
-                    G92String = ss
-                End If
-
-                Continue Do
-            End If
-
-
-            Call Tka62(Tanni, ss)
-
-            If igx(12) > 0 Then
-                NCS = igx(12)
-            End If
-
-            If igx(9) > 0 Then
-                NCF = igx(9)
-            End If
-
-            If igx(5) = 92 Then
-                G92Flag = 1
-                G92String = ss
-            End If
-
-
-            ' Reading stops at the first block whose igx(8) is 2, 30 or 99. Everything after it is
-            ' ignored.
-            If igx(8) = 2 Or igx(8) = 30 Or igx(8) = 99 Then
-                Exit Do
-            End If
-
-            ' Blocks with igx(17) = 0 produce no segment, but their S, F and G92 values have
-            ' already been taken above.
-            If igx(17) = 0 Then
-                Continue Do
-            End If
-
-            ' A move shorter than 0.01 on every axis adds no segment. Pmd is not updated either,
-            ' so later lines are still measured from the last kept point.
-            If (Math.Abs(Pmd(1) - out(1)) < 0.01 And _
-              Math.Abs(Pmd(2) - out(2)) < 0.01 And _
-              Math.Abs(Pmd(3) - out(3)) < 0.01) Then
-
-                Continue Do
-
-            End If
-
-
-            ' Get3dnc takes the segment start from Pmd, so Pmd must be moved to out only after the
-            ' segment has been built.
-            Call Get3dnc()
-
-            Call movf(3, out, Pmd)
-
-        Loop
-        ' NcMirrDebug is overwritten for every file read, so it holds only the last file's
-        ' segments.
-        Dim data1 As New System.IO.StreamWriter(Curdr & "\NcMirrDebug")
-        For j = 1 To Dat3No
-            ss = dat3(j).Dstring
-            data1.WriteLine(ss)
-        Next j
-        data1.Close()
-        Return False
-    End Function
-
-
-    Private Function Get3dnc() As Boolean
-
-        If igx(10) > 0 Then
-            NCD = igx(10)
-        End If
-
-        Dat3No = Dat3No + 1
-        dat3(Dat3No) = New Data3
-
-
-        ' The first segment's start Z is set to its end Z. This means the first block never
-        ' carries a Z word and is never treated as a downward rapid.
-        If Dat3No = 1 Then
-            Pmd(3) = out(3)
-        End If
-
-
-        dat3(Dat3No).GFlg1 = igx(1)
-        dat3(Dat3No).GFlg2 = igx(3)
-
-        dat3(Dat3No).Spt = New Pnt3D(Pmd(1), Pmd(2), Pmd(3))
-        dat3(Dat3No).Ept = New Pnt3D(out(1), out(2), out(3))
-
-        ' A block without its own feed takes the last feed seen, NCF.
-        If igx(9) > 0 Then
-            dat3(Dat3No).Feed = igx(9)
-        Else
-            dat3(Dat3No).Feed = NCF
-        End If
-
-        If igx(1) = 2 Or igx(1) = 3 Then
-            Call trarc3(dat3(Dat3No))
-        End If
-
-        ' G40 to G42 are recorded on this segment only. igx(3) is cleared here after being copied
-        ' into GFlg2.
-        If igx(3) >= 40 And igx(3) <= 42 Then
-            If igx(3) > 40 Then
-                NCO = igx(3)
-            End If
-
-            igx(3) = 0
-        End If
-
-        Return True
-
-    End Function
-
-    ''' <summary>
-    ''' Fills in the arc centre Cpt and radius R of a G02/G03 segment. The start point comes from
-    ''' Pmd and the end point from out.
-    ''' </summary>
-    Private Sub trarc3(ByRef dat33 As Data3)
-
-        Dim dr As Integer
-
-        Dim cir1 As Circle
-        Dim cir2 As Circle
-        Dim lin1 As Line
-        Dim pt1 As Object = New Pnt
-        Dim pt2 As Object = New Pnt
-
-
-        ' In R mode, the centre is one of the two intersections of circles of radius R drawn
-        ' around the start and end points.
-        If igx(14) = 1 Then
-
-            ' A negative R selects the other intersection. out(7) is made positive in place, so R
-            ' is stored as a positive value.
-            If out(7) < 0 Then
-                dr = 1
-                out(7) = -1 * out(7)
-            Else
-                dr = 0
-            End If
-
-            cir1 = New Circle(Pmd(1), Pmd(2), out(7))
-            cir2 = New Circle(out(1), out(2), out(7))
-
-            Call cir1.Intsect(cir2, pt1, pt2)
-            lin1 = New Line(cir1.Cpt, cir2.Cpt)
-
-            ' Orders pt1 and pt2 by which side of the start-to-end line they lie on, so the choice
-            ' below depends only on direction and the sign of R.
-            If lin1.RorL(pt1) = 2 Then
-                pt2 = pt1.Chgpnt(pt2)
-            End If
-
-
-            ' G02 with positive R, or G03 with negative R, takes pt2. The other two cases take
-            ' pt1.
-            If (igx(1) = 2 And dr = 0) Or _
-               (igx(1) = 3 And dr = 1) Then
-
-                dat33.Cpt = pt2
-            Else
-                dat33.Cpt = pt1
-            End If
-
-            dat33.R = out(7)
-
-        Else
-
-
-            ' In I/J mode, the centre is the start point plus (I, J) and the radius is the length
-            ' of (I, J). For example, start (10,0) with I=-10, J=0 gives centre (0,0) and R 10.
-            pt1 = New Pnt(out(4), out(5))
-            dat33.R = pt1.Leng
-            dat33.Cpt = New Pnt(Pmd(1) + out(4), Pmd(2) + out(5))
-
-        End If
-
-
-    End Sub
-
     Private Sub btnEditSub_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         Dim Fname As String
 
@@ -1131,7 +904,7 @@ Public Class FormNcMirror
 
     End Sub
 
-    Private Sub DataGridView1_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
+    Private Sub DataGridView1_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
         Dim row As Integer
         Dim col As Integer
 
@@ -1145,7 +918,7 @@ Public Class FormNcMirror
         DataGridView1.Item(col, row).Style.ForeColor = Color.DarkBlue
     End Sub
 
-    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         Dim row As Integer
         Dim col As Integer
 
