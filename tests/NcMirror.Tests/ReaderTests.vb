@@ -56,5 +56,9 @@ Public Class ReaderTests
             Assert.Equal(1, Dat3No)
             Assert.Equal({5.0, c.Item3, 10.0}, {Math.Round(dat3(1).Cpt.X, 2), Math.Round(dat3(1).Cpt.Y, 2), dat3(1).R})
         Next c
+        ' A half circle: the two circles only touch, and the centre is the point between them.
+        IO.File.WriteAllText(file, "G90 G01 X0 Y0 F100" & vbLf & "G02 X20. R10." & vbLf)
+        Assert.Equal(0, ncplotC(file))
+        Assert.Equal({10.0, 0.0}, {Math.Round(dat3(1).Cpt.X, 6), Math.Round(dat3(1).Cpt.Y, 6)})
     End Sub
 End Class
