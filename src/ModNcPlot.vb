@@ -66,15 +66,16 @@ Module ModNcPlot
 
             Select Case adr
                 Case "G"c
-                    Select Case CInt(Fix(v))
+                    Dim g As Integer = CInt(Fix(v))
+                    Select Case g
                         Case 0 To 3
-                            igx(1) = CInt(Fix(v))
+                            igx(1) = g
                         Case 17 To 19
-                            igx(2) = CInt(Fix(v))
+                            igx(2) = g
                         Case 40 To 42
-                            igx(3) = CInt(Fix(v))
+                            igx(3) = g
                         Case 90, 91
-                            igx(4) = CInt(Fix(v))
+                            igx(4) = g
                         Case 92
                             igx(5) = 92
                     End Select
@@ -487,8 +488,9 @@ Module ModNcPlot
             ' The G41/G42 segment runs from its programmed start to the offset start.
             pts.Add(segs(0).Sp)
             For k = 0 To segs.Count - 1
-                If segs(k).Arc AndAlso TrimmedSweep(segs(k)) > 0 Then
-                    AddArc(pts, segs(k).C, segs(k).R, AngleOn(segs(k), segs(k).Sp), If(segs(k).Ccw, 1, -1) * TrimmedSweep(segs(k)))
+                Dim sweep As Double = TrimmedSweep(segs(k))
+                If segs(k).Arc AndAlso sweep > 0 Then
+                    AddArc(pts, segs(k).C, segs(k).R, AngleOn(segs(k), segs(k).Sp), If(segs(k).Ccw, 1, -1) * sweep)
                 End If
                 pts.Add(segs(k).Ep)
                 If k < segs.Count - 1 Then
