@@ -640,7 +640,7 @@ Public Class FormNcMirror
             End If
             Exit Sub
         End If
-        NcFile = DirName & "\" & Fname
+        NcFile = DirName & IO.Path.DirectorySeparatorChar & Fname
 
 
         If Not IO.File.Exists(NcFile) Then

@@ -100,8 +100,13 @@ Module ModNcPlot
             End Select
         Loop
 
-        ' G92 sets the work coordinates and moves nothing.
+        ' G92 moves nothing: from it on the tool stands at the X, Y and Z that it names.
         If igx(5) = 92 Then
+            For ax = 1 To 3
+                If given(ax) Then
+                    out(ax) = word(ax)
+                End If
+            Next ax
             Exit Sub
         End If
         For ax = 1 To 3

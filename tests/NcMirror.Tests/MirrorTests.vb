@@ -102,7 +102,7 @@ Public Class MirrorTests
             "N0010G01Y0.000",
             "N0011G01G40X10.000Y-10.000",
             "M09",
-            "N0012G00Z0.000",
+            "N0012G00Z50.000",
             "N0013G00X0.000Y0.000",
             "M05", "M30", "%"}, Start(Form.RbtnXR))
     End Sub
@@ -187,7 +187,7 @@ Public Class MirrorTests
             waited += 1
         Loop
         Threading.Thread.Sleep(200)
-        Assert.Equal(Dir & "\O1000.nc", IO.File.ReadAllText(edited).Trim())
+        Assert.Equal(IO.Path.Combine(Dir, "O1000.nc"), IO.File.ReadAllText(edited).Trim())
     End Sub
 
     <Fact>

@@ -31,10 +31,10 @@ Public Class ReaderTests
         Assert.Equal({1, 91, 0, 0, 0, 1}, {igx(1), igx(4), igx(10), igx(9), igx(12), igx(17)})
         Assert.Equal({1.5, -2.5, -1.0}, {out(1), out(2), out(3)})
 
-        ' G92 moves nothing.
+        ' G92 moves nothing but sets the position.
         Tka62(1, "G90 G92 X0 Y0 Z50.")
         Assert.Equal({92, 0}, {igx(5), igx(17)})
-        Assert.Equal({1.5, -2.5, -1.0}, {out(1), out(2), out(3)})
+        Assert.Equal({0.0, 0.0, 50.0}, {out(1), out(2), out(3)})
 
         Tka62(1, "G03 X10. Y10. R-5. K1.")
         Assert.Equal({3, 1, 0, 1}, {igx(1), igx(14), igx(5), igx(17)})
