@@ -22,7 +22,10 @@ Public Class FormMain
                 MessageBox.Show("すでにアプリケーションが起動しています。")
             End If
 
+            ' The refused copy closes without saving its defaults over the running copy's file.
+            RemoveHandler Me.FormClosing, AddressOf FormMain_FormClosing
             Me.Close()   'フォームロード時のときに呼ばないと例外が発生します
+            Exit Sub
 
         End If
 
@@ -71,28 +74,30 @@ Public Class FormMain
             ''パラメータファイルを読み込んで、適用
             If System.IO.File.Exists(Curdr & "\Parameter.ini") Then
                 ''パラメータファイルがあるとき
-                Dim sr As New System.IO.StreamReader(Curdr & "\Parameter.ini")
+                Using sr As New System.IO.StreamReader(Curdr & "\Parameter.ini")
 
-                ' The lines must stay in the same order FormClosing writes them.
-                UseEditor = sr.ReadLine
+                    ' The lines must stay in the same order FormClosing writes them.
+                    UseEditor = sr.ReadLine
 
-                ' A missing or non-numeric line throws here. Values already read stay set, and
-                ' Hyoji is skipped by the Catch.
-                FastX = CInt(sr.ReadLine)
-                FastY = CInt(sr.ReadLine)
-                FastZ = CInt(sr.ReadLine)
-                G00Hosei = CDbl(sr.ReadLine)
-                G01Hosei = CDbl(sr.ReadLine)
-                ChangeG01 = CInt(sr.ReadLine)
-                RapidFeed = CInt(sr.ReadLine)
+                    ' A missing or non-numeric line throws here. Values already read stay set, the
+                    ' file is closed, and the Catch still calls Hyoji.
+                    FastX = CInt(sr.ReadLine)
+                    FastY = CInt(sr.ReadLine)
+                    FastZ = CInt(sr.ReadLine)
+                    G00Hosei = CDbl(sr.ReadLine)
+                    G01Hosei = CDbl(sr.ReadLine)
+                    ChangeG01 = CInt(sr.ReadLine)
+                    RapidFeed = CInt(sr.ReadLine)
 
-                sr.Close()
+                    sr.Close()
+                End Using
             End If
 
             Call Hyoji()
 
         Catch ex As Exception
             MsgBox(Curdr & "\Language.ini" & "または、" & "Parameter.ini" & "ファイルが読めません。" & vbCrLf & ex.Message)
+            Call Hyoji()
         End Try
 
 

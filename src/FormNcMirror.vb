@@ -321,6 +321,7 @@ Public Class FormNcMirror
             datr.Close()
         Else
             MsgBox("ＮＣデータ先頭追加ファイルがありません。")
+            Ssw.Close()
             Exit Sub
         End If
         ' -1 never matches a real feed, so the first cutting block always gets an F word.
@@ -402,6 +403,7 @@ Public Class FormNcMirror
 
                 If dat3(i).GFlg1 = 0 And ChangeG01 = 1 And dat3(i).Ept.Z - dat3(i).Spt.Z < 0 Then
                     Seg1Str = Seg1Str & "F" & Format(RapidFeed, "0")
+                    NCF = RapidFeed
                 End If
                 Ssw.WriteLine(Seg1Str)
                 If dat3(i).GFlg2 = 40 Then
@@ -436,6 +438,7 @@ Public Class FormNcMirror
             datr.Close()
         Else
             MsgBox("ＮＣデータ最終追加ファイルがありません。")
+            Ssw.Close()
             Exit Sub
         End If
         Ssw.WriteLine("%")
@@ -725,7 +728,7 @@ Public Class FormNcMirror
         Minus = CDbl(txtMinus.Text)
 
         row = DataGridView1.CurrentRow.Index
-        cutrad = CDbl(DataGridView1.Item(0, row).Value)
+        If DataGridView1.Item(0, row).Value <> "" Then cutrad = CDbl(DataGridView1.Item(0, row).Value)
 
         If cutrad <= 0 Then
             If English Then

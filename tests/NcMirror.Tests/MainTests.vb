@@ -63,6 +63,11 @@ Public Class MainTests
     <Fact>
     Public Sub ASecondCopyIsRefusedAndCloses()
         ' This thread stands for the running copy; the second copy starts on a thread of its own.
+        ' The refused copy must neither read the language file nor save its defaults over the
+        ' running copy's parameters.
+        Language("ENGLISH")
+        Curdr = Home
+        IO.File.WriteAllText(IO.Path.Combine(Home, "Parameter.ini"), "/bin/sh" & vbCrLf & "12000" & vbCrLf)
         Using running As New Mutex(False, "NcMirror")
             running.WaitOne(0)
             Dim said As List(Of String) = Nothing
@@ -79,6 +84,8 @@ Public Class MainTests
             Assert.Equal({"すでにアプリケーションが起動しています。"}, said)
             Assert.False(visible)
         End Using
+        Assert.False(English)
+        Assert.Equal({"/bin/sh", "12000"}, LinesOf(IO.Path.Combine(Home, "Parameter.ini")))
     End Sub
 
     <Fact>
@@ -109,6 +116,14 @@ Public Class MainTests
         End Using
         Assert.Equal({"/bin/sh", "12000", "11000", "8000", "0.5", "0.25", "1", "700"},
                      {UseEditor, FastX.ToString, FastY.ToString, FastZ.ToString, G00Hosei.ToString, G01Hosei.ToString, ChangeG01.ToString, RapidFeed.ToString})
+
+        ' A line that is no number: the start says so, and the close can still save the file.
+        IO.File.WriteAllText(IO.Path.Combine(Home, "Parameter.ini"), "/bin/sh" & vbCrLf & "fast" & vbCrLf)
+        Using fm As New FormMain
+            Assert.Single(Answered(Sub() fm.Show(), Function(f) f Is fm))
+            fm.Close()
+        End Using
+        Assert.Equal("/bin/sh", LinesOf(IO.Path.Combine(Home, "Parameter.ini"))(0))
     End Sub
 
     <Fact>

@@ -83,6 +83,10 @@ Public Class MirrorTests
             "N0013G00Z50.000",
             "M05", "M30", "%"}, Start(Form.RbtnF))
         Assert.Equal("MO1000.nc", Form.DataGridView1.Item(3, 0).Value)
+
+        ' A plunge by G00 becomes a cut at RapidFeed, so the next cut names its feed again.
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "O1000.nc"), String.Join(vbCrLf, "%", "G90 G00 X-10. Y-10.", "G01 Z-5. F200", "X10.", "G00 Z5.", "X20.", "Z-5.", "G01 X30.", "M30", "%"))
+        Assert.Equal({"N0006G01Z-5.000F500", "N0007G01X30.000F200"}, Start(Form.RbtnF).Skip(9).Take(2))
     End Sub
 
     <Fact>

@@ -42,6 +42,10 @@ Public Class PlotTests
             fm.DataGridView1.Rows.Add("5", "square.nc")
             fm.DataGridView1.CurrentCell = fm.DataGridView1.Item(1, 0)
             Assert.Equal({"FormGraphDispNC"}, Answered(Sub() fm.btnOffDisp.PerformClick()))
+            ' A row as NcMirrData.ini gives it back when its radius was never entered.
+            fm.DataGridView1.Rows.Add("", "slot.nc")
+            fm.DataGridView1.CurrentCell = fm.DataGridView1.Item(1, 1)
+            Assert.Equal({"There is not cutter Radius."}, Answered(Sub() fm.btnOffDisp.PerformClick()))
         End Using
         Assert.Equal({"0.000,0.000", "-10.000,-10.000", "0.000,0.000", "0.000,20.000", "20.000,20.000", "20.000,0.000", "0.000,0.000", "-10.000,-10.000", "-9999"}, Points("File30"))
 
