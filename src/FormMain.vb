@@ -224,10 +224,9 @@ Public Class FormMain
     End Sub
 
     Private Sub btnSet_Click(sender As System.Object, e As System.EventArgs) Handles btnSet.Click
-        ' Declared as Object, so showdialog is bound at run time.
-        Dim fs As Object = New FormSet
+        Dim fs As New FormSet
 
-        fs.showdialog()
+        fs.ShowDialog()
 
     End Sub
 End Class

@@ -704,7 +704,7 @@ Public Class FormNcMirror
             Exit Sub
         End If
 
-        Dim table As Object = New FormGraphCircle
+        Dim table As New FormGraphCircle
         table.ShowDialog()
 
 

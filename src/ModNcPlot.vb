@@ -301,8 +301,8 @@ Module ModNcPlot
         Dim cir1 As Circle
         Dim cir2 As Circle
         Dim lin1 As Line
-        Dim pt1 As Object = New Pnt
-        Dim pt2 As Object = New Pnt
+        Dim pt1 As New Pnt
+        Dim pt2 As New Pnt
 
 
         ' In R mode, the centre is one of the two intersections of circles of radius R drawn
