@@ -7,7 +7,6 @@ Public Class FormNcMirror
     Private Sub BtnSelect_Click(sender As System.Object, e As System.EventArgs) Handles BtnSelect.Click
         Dim i As Integer
         Dim leng As Integer
-        Dim sei As Integer
         Dim Fname As String
         Dim Mname As String
         Dim Fg As Integer
@@ -48,7 +47,6 @@ Public Class FormNcMirror
         Dim FileAdd As String
         Dim DispFileName As String
         Dim FilePath As String
-        Dim DispFilePath As String
         Dim fg As Integer
         If TextAdd.Text = "" Then
             If English Then
@@ -222,7 +220,6 @@ Public Class FormNcMirror
 
         Dim i As Integer
         Dim j As Integer
-        Dim lin As New Line
 
         Dim G40 As Integer
 
@@ -261,11 +258,8 @@ Public Class FormNcMirror
     End Sub
     Private Sub NCOutput(filename As String)
         Dim Nnum As Integer
-        Dim ngg As Integer
-        Dim XYZstr, Seg1Str As String
+        Dim Seg1Str As String
         Dim inp As String
-        Dim tmpF As Single
-        Dim tmpS As String
         Dim tmpX As Double
         Dim tmpY As Double
 
@@ -304,7 +298,6 @@ Public Class FormNcMirror
 
 
 
-        Ngg = -1
         ' NCdataPre.ini and NCdataPost.ini are both required. Their non-empty lines are copied as
         ' they are, and blank lines are dropped.
         If System.IO.File.Exists(Curdr & "\NCdataPre.ini") Then
@@ -713,9 +706,8 @@ Public Class FormNcMirror
         Dim Fname As String
         Dim cutrad As Double
         Dim Minus As Double
-        Dim Chk As String
 
-        Dim row As Integer, col As Integer
+        Dim row As Integer
 
         If txtMinus.Text = "" Then
             If English Then
@@ -824,8 +816,7 @@ Public Class FormNcMirror
         Dim Mname As String
         Dim DirFname As String
         Dim DirMname As String
-        Dim row As Integer, col As Integer
-        Dim Padress As Point
+        Dim row As Integer
         ' Uses the current row's source name (column 1) and mirror name (column 3) regardless of
         ' which cell is selected.
         row = DataGridView1.CurrentRow.Index
@@ -951,7 +942,6 @@ Public Class FormNcMirror
         Dim Fname As String
         Dim cutrad As Double
         Dim Minus As Double
-        Dim Chk As String
         Dim ChkOk As Boolean
 
         Dim row As Integer, col As Integer
@@ -1048,9 +1038,8 @@ Public Class FormNcMirror
         Dim Rad As String
         Dim cutrad As Double
         Dim Minus As Double
-        Dim Chk As String
 
-        Dim row As Integer, col As Integer
+        Dim row As Integer
         If txtMinus.Text = "" Then
             If English Then
                 MsgBox("There is no Minus value for interference.", 0, "Error")
@@ -1077,9 +1066,7 @@ Public Class FormNcMirror
 
             Rad = DataGridView1.Item(0, row).Value
             Fname = DataGridView1.Item(1, row).Value
-            Chk = DataGridView1.Item(2, row).Value
             Mname = DataGridView1.Item(3, row).Value
-            Chk = DataGridView1.Item(4, row).Value
 
             ' The first fully blank row ends the check. A row missing its radius stops the whole
             ' run, and results already written stay.

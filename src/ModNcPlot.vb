@@ -132,7 +132,6 @@ Module ModNcPlot
     Public Function read3nc() As Boolean
 
         Dim ss As String
-        Dim i As Integer
         Dim j As Integer
         Dim cc As Char
 
