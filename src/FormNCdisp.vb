@@ -68,17 +68,17 @@ Public Class FormNCdisp
     Private Function FileThere(ByVal Fname As String) As Boolean
         If Fname = "" Then
             If English Then
-                MsgBox("File is not selected.", 0, "Error")
+                MsgBox("File is not selected.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが選択されていません。", 0, "エラー")
+                MsgBox("ファイルが選択されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Return False
         End If
         If Not IO.File.Exists(txtDir.Text & "\" & Fname) Then
             If English Then
-                MsgBox("There is no File.", 0, "Error")
+                MsgBox("There is no File.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが存在しません。", 0, "エラー")
+                MsgBox("ファイルが存在しません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Return False
         End If

@@ -111,9 +111,9 @@ Public Class FormNcMirror
                 FilePath = DirName & "\" & FileName
                 If IO.File.Exists(FilePath) = False Then
                     If English Then
-                        MsgBox("There is not a NC File. ", 0, "Error!")
+                        MsgBox("There is not a NC File. ", MsgBoxStyle.OkOnly, "Error!")
                     Else
-                        MsgBox("ＮＣファイルがありません。", 0, "エラー！")
+                        MsgBox("ＮＣファイルがありません。", MsgBoxStyle.OkOnly, "エラー！")
                     End If
                     Exit Sub
                 End If
@@ -630,9 +630,9 @@ Public Class FormNcMirror
         Fname = DataGridView1.CurrentCell.Value
         If Fname = "" Then
             If English Then
-                MsgBox("File is not selected.", 0, "Error")
+                MsgBox("File is not selected.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが選択されていません。", 0, "エラー")
+                MsgBox("ファイルが選択されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -641,9 +641,9 @@ Public Class FormNcMirror
 
         If Not IO.File.Exists(NcFile) Then
             If English Then
-                MsgBox("There is not a File.", 0, "Error")
+                MsgBox("There is not a File.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが存在しません。", 0, "エラー")
+                MsgBox("ファイルが存在しません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
 
@@ -660,9 +660,9 @@ Public Class FormNcMirror
         Fname = DataGridView1.CurrentCell.Value
         If Fname = "" Then
             If English Then
-                MsgBox("File is not selected.", 0, "Error")
+                MsgBox("File is not selected.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが選択されていません。", 0, "エラー")
+                MsgBox("ファイルが選択されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -670,9 +670,9 @@ Public Class FormNcMirror
 
         If Not IO.File.Exists(NcFile) Then
             If English Then
-                MsgBox("There is no File.", 0, "Error")
+                MsgBox("There is no File.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが存在しません。", 0, "エラー")
+                MsgBox("ファイルが存在しません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
 
@@ -711,9 +711,9 @@ Public Class FormNcMirror
 
         If txtMinus.Text = "" Then
             If English Then
-                MsgBox("There is no Minus value for interference.", 0, "Error")
+                MsgBox("There is no Minus value for interference.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("干渉チェックマイナス値が入力されていません。", 0, "エラー")
+                MsgBox("干渉チェックマイナス値が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -724,9 +724,9 @@ Public Class FormNcMirror
 
         If cutrad <= 0 Then
             If English Then
-                MsgBox("There is not cutter Radius.", 0, "Error")
+                MsgBox("There is not cutter Radius.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("工具半径が入力されていません。", 0, "エラー")
+                MsgBox("工具半径が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -734,9 +734,9 @@ Public Class FormNcMirror
         Fname = DataGridView1.CurrentCell.Value
         If Fname = "" Then
             If English Then
-                MsgBox("File is not selected.", 0, "Error")
+                MsgBox("File is not selected.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが選択されていません。", 0, "エラー")
+                MsgBox("ファイルが選択されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -744,9 +744,9 @@ Public Class FormNcMirror
 
         If Not IO.File.Exists(NcFile) Then
             If English Then
-                MsgBox("There is no File.", 0, "Error")
+                MsgBox("There is no File.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが存在しません。", 0, "エラー")
+                MsgBox("ファイルが存在しません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
 
@@ -827,9 +827,9 @@ Public Class FormNcMirror
         DirMname = DirName & "\" & Mname
         If IO.File.Exists(DirFname) = False Or IO.File.Exists(DirMname) = False Then
             If English Then
-                MsgBox("There are no 2 File.", 0, "Error")
+                MsgBox("There are no 2 File.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("両方または片方のファイルが存在しません。", 0, "エラー")
+                MsgBox("両方または片方のファイルが存在しません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
 
@@ -947,9 +947,9 @@ Public Class FormNcMirror
         Dim row As Integer, col As Integer
         If txtMinus.Text = "" Then
             If English Then
-                MsgBox("There is no Minus value for interference.", 0, "Error")
+                MsgBox("There is no Minus value for interference.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("干渉チェックマイナス値が入力されていません。", 0, "エラー")
+                MsgBox("干渉チェックマイナス値が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -958,9 +958,9 @@ Public Class FormNcMirror
         Fname = DataGridView1.CurrentCell.Value
         If Fname = "" Then
             If English Then
-                MsgBox("File is not selected.", 0, "Error")
+                MsgBox("File is not selected.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが選択されていません。", 0, "エラー")
+                MsgBox("ファイルが選択されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -968,9 +968,9 @@ Public Class FormNcMirror
 
         If Not IO.File.Exists(NcFile) Then
             If English Then
-                MsgBox("There is no File.", 0, "Error")
+                MsgBox("There is no File.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("ファイルが存在しません。", 0, "エラー")
+                MsgBox("ファイルが存在しません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
 
@@ -990,9 +990,9 @@ Public Class FormNcMirror
 
         If DataGridView1.Item(0, row).Value = "" Then
             If English Then
-                MsgBox("There is not cutter Radius.", 0, "Error")
+                MsgBox("There is not cutter Radius.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("工具半径が入力されていません。", 0, "エラー")
+                MsgBox("工具半径が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -1000,9 +1000,9 @@ Public Class FormNcMirror
 
         If cutrad <= 0 Then
             If English Then
-                MsgBox("There is not cutter Radius.", 0, "Error")
+                MsgBox("There is not cutter Radius.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("工具半径が入力されていません。", 0, "エラー")
+                MsgBox("工具半径が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -1011,9 +1011,9 @@ Public Class FormNcMirror
         ' with minus 0.02 passes, but minus 5 or 0 is rejected.
         If Minus <= 0 Or cutrad - Minus <= 0 Then
             If English Then
-                MsgBox("[Minus value for interference] is greater than Cutter radisu or minus value.", 0, "Error")
+                MsgBox("[Minus value for interference] is greater than Cutter radisu or minus value.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("干渉チェックマイナス値が工具半径より大きいか、またはマイナス値です。", 0, "エラー")
+                MsgBox("干渉チェックマイナス値が工具半径より大きいか、またはマイナス値です。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -1042,9 +1042,9 @@ Public Class FormNcMirror
         Dim row As Integer
         If txtMinus.Text = "" Then
             If English Then
-                MsgBox("There is no Minus value for interference.", 0, "Error")
+                MsgBox("There is no Minus value for interference.", MsgBoxStyle.OkOnly, "Error")
             Else
-                MsgBox("干渉チェックマイナス値が入力されていません。", 0, "エラー")
+                MsgBox("干渉チェックマイナス値が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
             End If
             Exit Sub
         End If
@@ -1077,9 +1077,9 @@ Public Class FormNcMirror
 
             If Rad = "" Then
                 If English Then
-                    MsgBox("There is not cutter Radius.", 0, "Error")
+                    MsgBox("There is not cutter Radius.", MsgBoxStyle.OkOnly, "Error")
                 Else
-                    MsgBox("工具半径が入力されていません。", 0, "エラー")
+                    MsgBox("工具半径が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
                 End If
                 Exit Sub
             End If
@@ -1087,9 +1087,9 @@ Public Class FormNcMirror
 
             If cutrad <= 0 Then
                 If English Then
-                    MsgBox("There is not cutter Radius.", 0, "Error")
+                    MsgBox("There is not cutter Radius.", MsgBoxStyle.OkOnly, "Error")
                 Else
-                    MsgBox("工具半径が入力されていません。", 0, "エラー")
+                    MsgBox("工具半径が入力されていません。", MsgBoxStyle.OkOnly, "エラー")
                 End If
                 Exit Sub
             End If
