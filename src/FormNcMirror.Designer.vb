@@ -57,7 +57,7 @@ Partial Class FormNcMirror
         Me.txtDir = New System.Windows.Forms.TextBox()
         Me.btnDisp = New System.Windows.Forms.Button()
         Me.btnEdit = New System.Windows.Forms.Button()
-        Me.btnlntFall = New System.Windows.Forms.Button()
+        Me.btnIntFall = New System.Windows.Forms.Button()
         Me.rbn100 = New System.Windows.Forms.RadioButton()
         Me.rbn1000 = New System.Windows.Forms.RadioButton()
         Me.rbn1 = New System.Windows.Forms.RadioButton()
@@ -453,17 +453,17 @@ Partial Class FormNcMirror
         Me.btnEdit.Text = "編集"
         Me.btnEdit.UseVisualStyleBackColor = True
         '
-        'btnlntFall
+        'btnIntFall
         '
-        Me.btnlntFall.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.btnlntFall.ForeColor = System.Drawing.Color.Blue
-        Me.btnlntFall.Location = New System.Drawing.Point(309, 605)
-        Me.btnlntFall.Margin = New System.Windows.Forms.Padding(4)
-        Me.btnlntFall.Name = "btnlntFall"
-        Me.btnlntFall.Size = New System.Drawing.Size(123, 33)
-        Me.btnlntFall.TabIndex = 8
-        Me.btnlntFall.Text = "全干渉チェック"
-        Me.btnlntFall.UseVisualStyleBackColor = True
+        Me.btnIntFall.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.btnIntFall.ForeColor = System.Drawing.Color.Blue
+        Me.btnIntFall.Location = New System.Drawing.Point(309, 605)
+        Me.btnIntFall.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnIntFall.Name = "btnIntFall"
+        Me.btnIntFall.Size = New System.Drawing.Size(123, 33)
+        Me.btnIntFall.TabIndex = 8
+        Me.btnIntFall.Text = "全干渉チェック"
+        Me.btnIntFall.UseVisualStyleBackColor = True
         '
         'rbn100
         '
@@ -600,7 +600,7 @@ Partial Class FormNcMirror
         Me.ClientSize = New System.Drawing.Size(678, 649)
         Me.Controls.Add(Me.txtMinus)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.btnlntFall)
+        Me.Controls.Add(Me.btnIntFall)
         Me.Controls.Add(Me.Panel4)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Panel3)
@@ -666,7 +666,7 @@ Partial Class FormNcMirror
     Friend WithEvents Label6 As Label
     Friend WithEvents btnDispAll As Button
     Friend WithEvents DataGridView1 As DataGridView
-    Friend WithEvents btnlntFall As Button
+    Friend WithEvents btnIntFall As Button
     Friend WithEvents btnIntF As Button
     Friend WithEvents Label7 As Label
     Friend WithEvents txtMinus As TextBox

@@ -611,7 +611,7 @@ Public Class FormNcMirror
             Label6.Text = "Folder"
             Label7.Text = "Minus value for Inter"
             btnIntF.Text = "Interfere"
-            btnlntFall.Text = "All Interfere"
+            btnIntFall.Text = "All Interfere"
             btnEdit.Text = "EDIT"
             btnDisp.Text = "NC DISP"
             btnOffDisp.Text = "OFF DISP"
@@ -1032,7 +1032,7 @@ Public Class FormNcMirror
         End If
     End Sub
 
-    Private Sub btnlntFall_Click(sender As Object, e As EventArgs) Handles btnlntFall.Click
+    Private Sub btnIntFall_Click(sender As Object, e As EventArgs) Handles btnIntFall.Click
         Dim Fname As String
         Dim Mname As String
         Dim Rad As String

@@ -89,7 +89,7 @@ Public Class CheckTests
     <Fact>
     Public Sub AllInterfereJudgesEveryRow()
         Using fm As FormNcMirror = MirrorWindow()
-            Assert.Empty(Answered(Sub() fm.btnlntFall.PerformClick()))
+            Assert.Empty(Answered(Sub() fm.btnIntFall.PerformClick()))
             Assert.Equal({"* Error *", "ok", "ok", "ok"},
                          {fm.DataGridView1.Item(2, 0).Value, fm.DataGridView1.Item(4, 0).Value, fm.DataGridView1.Item(2, 1).Value, fm.DataGridView1.Item(4, 1).Value})
         End Using
